@@ -111,8 +111,8 @@ Public Class frmCBM
             Dim id As String
             Dim sp As Integer
             For Each f As String In fl.FileNames
-                sp = f.LastIndexOf("\"c)
-                ' Splits at the last backslash so the folder keeps its trailing separator, e.g.
+                sp = f.LastIndexOf(IO.Path.DirectorySeparatorChar)
+                ' Splits at the last separator so the folder keeps its trailing separator, e.g.
                 ' "C:\data\a" gives "C:\data\" and "a".
                 id = LoadRegime(f.Substring(0, sp + 1), f.Substring(sp + 1)).ToString("0")
                 lstRegime.Items.Add(New clsLstItm(f.Substring(sp + 1), id))

@@ -152,6 +152,22 @@ Module modCBMSIT
     End Sub
 
     ''' <summary>
+    ''' Builds the project data on the UI thread, since the Fill methods log to the form, then
+    ''' writes the new project file in pathCBMout on trd. timStatus and ShowStatus follow the write.
+    ''' </summary>
+    Friend Sub CreateDB()
+        fileCbmDatabaseName = pathCBMout & AppNameFile & "_" & Now.ToString("yyyyMMdd_HHmmss") & ".mdb"
+        Dim Data As UserDataSet = FillUserData()
+        Dim DefaultRows As DefaultRows = FillDefaultRows(New CBMDBObject(pathCBMdb & "ArchiveIndex_Beta_Install.mdb"))
+        Dim Mapping As MappingOptions = FillMapping(DefaultRows, Data)
+        status = New ProjectCreationStatus
+        writer = New CBMProjectWriter(fileCbmDatabaseName, pathCBMdb & "InputDB_Template.mdb", Data, DefaultRows, Mapping, status)
+        trd = New Threading.Thread(AddressOf writer.Write)
+        trd.Start()
+        frmCBM.timStatus.Enabled = True
+    End Sub
+
+    ''' <summary>
     ''' Polls the worker. The call that finds the thread stopped turns off the timer and then runs
     ''' the completion steps below in that same pass.
     ''' </summary>

@@ -2,6 +2,8 @@ Option Compare Text
 Imports System.IO
 Module modProgram
     Friend OnLoadDeleteTemp As Boolean = False
+    Friend OnLoadOpenFiles As Boolean = True
+    Friend OnExitDeleteTemp As Boolean = True
     Friend AppNameFile As String = "TIPSY-CBM"
     Friend FansierCurUserKey As String = "Software\Example Agency\" & AppNameFile ''hkew current user settings key
     Friend VersionType As String = "" ' Obsolete - can contain beta(for example). For nothing put ""
@@ -46,15 +48,16 @@ Module modProgram
         pathUser = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         pathProg = Application.StartupPath
         pathPlotsyTemp = My.Computer.FileSystem.SpecialDirectories.Temp
-        ' A trailing backslash is ensured before subfolder names are appended below.
-        If Not pathPlotsyTemp.EndsWith("\") Then pathPlotsyTemp = pathPlotsyTemp & "\"
-        If Not pathProg.EndsWith("\") Then pathProg = pathProg & "\"
-        If Not pathUser.EndsWith("\") Then pathUser = pathUser & "\"
-        If Not pathTemp.EndsWith("\") Then pathTemp = pathTemp & "\"
+        ' A trailing separator is ensured before subfolder names are appended below.
+        Dim sep As Char = Path.DirectorySeparatorChar
+        If Not pathPlotsyTemp.EndsWith(sep) Then pathPlotsyTemp = pathPlotsyTemp & sep
+        If Not pathProg.EndsWith(sep) Then pathProg = pathProg & sep
+        If Not pathUser.EndsWith(sep) Then pathUser = pathUser & sep
+        If Not pathTemp.EndsWith(sep) Then pathTemp = pathTemp & sep
 
-        pathPlotsyTemp = pathPlotsyTemp & "PLOTSY\"
-        pathTemp = pathTemp & AppNameFile & "\"
-        pathUser = pathUser & AppNameFile & "\"
+        pathPlotsyTemp = pathPlotsyTemp & "PLOTSY" & sep
+        pathTemp = pathTemp & AppNameFile & sep
+        pathUser = pathUser & AppNameFile & sep
 
         If Not Directory.Exists(pathPlotsyTemp) Then My.Computer.FileSystem.CreateDirectory(pathPlotsyTemp)
         If Not Directory.Exists(pathTemp) Then My.Computer.FileSystem.CreateDirectory(pathTemp)
@@ -62,7 +65,7 @@ Module modProgram
 
 
         ' The empty value name reads the key's default value.
-        Dim sd As Object = My.Computer.Registry.GetValue("HKEY_CLASSES_ROOT\CBM Project File\shell\open\command", "", "")
+        Dim sd As Object = My.Computer.Registry.GetValue("HKEY_CLASSES_ROOT\CBM Project File\shell\open\command", "", Nothing)
         ' Nothing only when the key is absent. Then the database and output paths fall back to the
         ' program and user folders.
         If sd Is Nothing Then
@@ -74,11 +77,11 @@ Module modProgram
             ' Element 1 is the text between the first pair of double quotes. A value without a
             ' quote throws here.
             pathCBMroot = sd.ToString().Split(New [Char]() {""""c})(1)
-            ' Keeps everything up to and including the last backslash, e.g. "C:\CBM\Tool.exe"
+            ' Keeps everything up to and including the last separator, e.g. "C:\CBM\Tool.exe"
             ' gives "C:\CBM\".
-            pathCBMroot = pathCBMroot.Substring(0, pathCBMroot.LastIndexOf("\"c) + 1)
-            pathCBMdb = pathCBMroot & "Admin\DBs\"
-            pathCBMout = pathCBMroot & "Projects\TIPSY\"
+            pathCBMroot = pathCBMroot.Substring(0, pathCBMroot.LastIndexOf(sep) + 1)
+            pathCBMdb = pathCBMroot & "Admin" & sep & "DBs" & sep
+            pathCBMout = pathCBMroot & "Projects" & sep & "TIPSY" & sep
             If Not Directory.Exists(pathCBMout) Then My.Computer.FileSystem.CreateDirectory(pathCBMout)
         End If
 

@@ -1,0 +1,39 @@
+''' <summary>
+''' The jobs of the main window, run on the started program as a user runs them.
+''' </summary>
+<Collection("Program")>
+Public Class ProgramTests
+    Private ReadOnly p As ProgramFixture
+
+    Public Sub New(ByVal p As ProgramFixture)
+        Me.p = p
+        p.ClearRegimes()
+    End Sub
+
+    <Fact>
+    Public Sub StartFillsTheCombosFromTheDatabases()
+        Assert.Equal("", p.OnUI(Function() pathCBMroot))
+        Assert.IsNotType(Of frmCBM)(p.StartDialog)
+        Dim spus As String() = p.OnUI(Function() p.Form.cmbSPU.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
+        Assert.Equal({"British Columbia - Boreal Cordillera", "British Columbia - Boreal Plains", "British Columbia - Montane Cordillera",
+                      "British Columbia - Pacific Maritime", "British Columbia - Taiga Plains"}, spus)
+        Assert.Equal("Forest land remaining forest land", p.OnUI(Function() p.Form.cmbUNFCCC.Items(0).ToString()))
+        Assert.Equal(3, p.OnUI(Function() p.Form.cmbUNFCCC.Items.Count))
+        Assert.Equal("Wildfire", p.OnUI(Function() p.Form.cmbDistHistoric.Items(1).ToString()))
+        Assert.Equal("Clearcut harvest", p.OnUI(Function() p.Form.cmbDistRecent.Items(4).ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub OpenShowsEachRegimesValues()
+        p.OpenFiles("coast.rgm", "interior.rgm")
+        Assert.Equal({"coast.rgm", "interior.rgm"}, p.OnUI(Function() p.Form.lstRegime.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()))
+        p.OnUI(Sub() p.Form.lstRegime.SelectedIndex = 0)
+        Assert.Equal(12.5D, p.OnUI(Function() p.Form.numArea.Value))
+        Assert.Equal(60D, p.OnUI(Function() p.Form.numAgeHarvest.Value))
+        Assert.Equal("British Columbia - Pacific Maritime", p.OnUI(Function() p.Form.cmbSPU.Text))
+        Assert.Equal("Coastal Douglas-fir, planted" & vbCrLf & vbCrLf & "Site index 30" & vbCrLf, p.OnUI(Function() p.Form.txtHeader.Text))
+        p.OnUI(Sub() p.Form.lstRegime.SelectedIndex = 1)
+        Assert.Equal(1D, p.OnUI(Function() p.Form.numArea.Value))
+        Assert.Equal("British Columbia - Boreal Plains", p.OnUI(Function() p.Form.cmbSPU.Text))
+    End Sub
+End Class
