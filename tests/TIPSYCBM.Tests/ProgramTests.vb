@@ -36,4 +36,37 @@ Public Class ProgramTests
         Assert.Equal(1D, p.OnUI(Function() p.Form.numArea.Value))
         Assert.Equal("British Columbia - Boreal Plains", p.OnUI(Function() p.Form.cmbSPU.Text))
     End Sub
+
+    <Fact>
+    Public Sub RegimeArrivingInTheTempFolderIsListed()
+        IO.File.Copy(IO.Path.Combine(ProgramFixture.DataFolder, "coast.rgm"), p.OnUI(Function() pathTemp) & "arrived.rgm")
+        ProgramFixture.WaitFor(Function() If(p.OnUI(Function() p.Form.lstRegime.Items.Count) > 0, "", Nothing))
+        Assert.Equal("arrived.rgm", p.OnUI(Function() p.Form.lstRegime.SelectedItem.ToString()))
+        Assert.Equal(12.5D, p.OnUI(Function() p.Form.numArea.Value))
+    End Sub
+
+    <Fact>
+    Public Sub EditingAValueAndRenamingARegime()
+        p.OpenFiles("coast.rgm")
+        p.OnUI(Sub()
+                   p.Form.cmbDistRecent.SelectedIndex = 2
+                   p.Form.txtRegimeName.Focus()
+                   p.Form.txtRegimeName.Text = "coast, thinned"
+                   p.Form.lstRegime.Focus()
+               End Sub)
+        Assert.Equal("Partial cut", p.OnUI(Function() GetUserValue(cRGM(0), gidDistRecent)))
+        Assert.Equal("coast, thinned", p.OnUI(Function() cRGM(0).filename))
+        Assert.Equal("coast, thinned", p.OnUI(Function() p.Form.lstRegime.Items(0).ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub StatusLabelOpensTheLog()
+        p.OpenFiles("interior.rgm")
+        p.Form.BeginInvoke(Sub() p.Form.tooStatus.PerformClick())
+        Dim log As frmLog = CType(ProgramFixture.WaitForDialog(), frmLog)
+        Dim shown As String() = p.OnUI(Function() log.lstLog.Items.Cast(Of String).ToArray())
+        log.Invoke(Sub() log.Close())
+        Assert.Equal(p.OnUI(Function() StatusLog), shown)
+        Assert.Contains("interior.rgm  SPU = 39", shown)
+    End Sub
 End Class
