@@ -613,9 +613,9 @@ Partial Class frmCBM
         '
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton, Me.tsbLoadRegime, Me.SaveToolStripButton, Me.tsbCBM, Me.PrintToolStripButton, Me.toolStripSeparator6, Me.CutToolStripButton, Me.CopyToolStripButton, Me.PasteToolStripButton, Me.toolStripSeparator7, Me.HelpToolStripButton})
-        Me.ToolStrip1.Location = New System.Drawing.Point(3, 24)
+        Me.ToolStrip1.Location = New System.Drawing.Point(3, 0)
         Me.ToolStrip1.Name = "ToolStrip1"
-        Me.ToolStrip1.Size = New System.Drawing.Size(58, 25)
+        Me.ToolStrip1.Size = New System.Drawing.Size(227, 25)
         Me.ToolStrip1.TabIndex = 1
         '
         'NewToolStripButton

@@ -27,7 +27,9 @@ Public Class SendToCBMTests
     <Fact>
     Public Sub SendWritesEachRegimeIntoANewProject()
         p.OpenFiles("coast.rgm", "interior.rgm")
-        Assert.True(p.OnUI(Function() p.Form.ToolStrip1.Parent.ClientRectangle.Contains(p.Form.ToolStrip1.Bounds) AndAlso p.Form.tsbCBM.Available))
+        ' The toolbar lies inside its panel, and a click on the button's middle reaches the button.
+        Assert.True(p.OnUI(Function() p.Form.ToolStrip1.Parent.ClientRectangle.Contains(p.Form.ToolStrip1.Bounds)))
+        Assert.Same(p.Form.tsbCBM, p.OnUI(Function() p.Form.ToolStrip1.GetItemAt(p.Form.tsbCBM.Bounds.X + 11, p.Form.tsbCBM.Bounds.Y + 11)))
         Dim log As String() = Send()
         Assert.Contains("Wrote Yield Curves", log)
         Dim project As String = log.Last().Substring("CBM Project Saved: ".Length)
