@@ -242,6 +242,11 @@ Public Class frmCBM
     End Sub
 
     Private Sub tsmHelp_Click(sender As Object, e As EventArgs) Handles tsmHelp.Click
+        ' Mono's Process.Start doesn't hand a document to the desktop's opener, so it is called here.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", Chr(34) & pathProg & "TIPSY-CBM.pdf" & Chr(34))
+            Return
+        End If
         Process.Start(pathProg & "TIPSY-CBM.pdf")
     End Sub
 End Class

@@ -69,4 +69,19 @@ Public Class ProgramTests
         Assert.Equal(p.OnUI(Function() StatusLog), shown)
         Assert.Contains("interior.rgm  SPU = 39", shown)
     End Sub
+
+    <Fact>
+    Public Sub HelpHandsTheInstructionsToTheDesktopOpener()
+        ' An xdg-open of the test's own records what the program hands it.
+        Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "opener")
+        IO.Directory.CreateDirectory(bin)
+        Dim opened As String = IO.Path.Combine(bin, "opened")
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf %s ""$1"" > " & opened & vbLf)
+        Environment.SetEnvironmentVariable("PATH", bin & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
+        p.Form.BeginInvoke(Sub() p.Form.tsmHelp.PerformClick())
+        Dim pdf As String = ProgramFixture.WaitFor(Function() If(IO.File.Exists(opened), IO.File.ReadAllText(opened), Nothing))
+        Assert.Equal(p.OnUI(Function() pathProg) & "TIPSY-CBM.pdf", pdf)
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf))
+    End Sub
 End Class
