@@ -9,4 +9,12 @@ cp -r "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/." "$out/"
 scratch=$(mktemp -d)
 trap 'rm -rf "$scratch"' EXIT
 mkdir "$scratch/home" "$scratch/tmp"
-HOME="$scratch/home" TMPDIR="$scratch/tmp" xvfb-run -a mono "$out/xunit.console.exe" "$out/TIPSY-CBM.Tests.dll" -noappdomain "$@"
+set +e
+HOME="$scratch/home" TMPDIR="$scratch/tmp" xvfb-run -a mono "$out/xunit.console.exe" "$out/TIPSY-CBM.Tests.dll" -noappdomain "$@" | tee "$scratch/out"
+rc=${PIPESTATUS[0]}
+# The closing line in the plain form: N passed, N failed, N skipped.
+sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$scratch/out" |
+  while read -r total errors failed skipped; do
+    echo "xunit: $((total - errors - failed - skipped)) passed, $((errors + failed)) failed, $skipped skipped"
+  done
+exit "$rc"
