@@ -13,7 +13,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub StartFillsTheCombosFromTheDatabases()
         Assert.Equal("", p.OnUI(Function() pathCBMroot))
-        Assert.IsNotType(Of frmCBM)(p.StartDialog)
+        Assert.Contains("MessageBox", p.StartDialog.GetType().FullName)
         Dim spus As String() = p.OnUI(Function() p.Form.cmbSPU.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray())
         Assert.Equal({"British Columbia - Boreal Cordillera", "British Columbia - Boreal Plains", "British Columbia - Montane Cordillera",
                       "British Columbia - Pacific Maritime", "British Columbia - Taiga Plains"}, spus)
