@@ -5,7 +5,8 @@ set -euo pipefail
 cd "$(dirname "$0")/TIPSYCBM.Tests"
 dotnet build -v q -nologo
 out=bin/Debug/net48
-cp -r "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/." "$out/"
+packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
+cp -r "$packages/xunit.runner.console/2.9.3/tools/net48/." "$out/"
 scratch=$(mktemp -d)
 trap 'rm -rf "$scratch"' EXIT
 mkdir "$scratch/home" "$scratch/tmp"
