@@ -12,10 +12,12 @@ Public NotInheritable Class frmAbout
         Me.Text = "About " & ApplicationTitle.Text
 
         ' Initialize all of the text displayed on the About Box.
-        Dim v As String = VersionType & String.Format(Version.Text, My.Application.Info.Version.Major, _
+        ' Version.Text holds the designer's format template until it is overwritten below, so the
+        ' first opening keeps the template in Version.Tag for the next ones.
+        If Version.Tag Is Nothing Then Version.Tag = Version.Text
+        Dim v As String = VersionType & String.Format(Version.Tag, My.Application.Info.Version.Major, _
             My.Application.Info.Version.Minor)
-        ' Version.Text held the format template and is overwritten here, so formatting works only
-        ' once. Minor is padded to two digits: 4.5 shows as 4.05.
+        ' Minor is padded to two digits: 4.5 shows as 4.05.
         Version.Text = v & " - " & VersionDate.ToString("MMMM d, yyyy")
 
         Copyright.Text = My.Application.Info.Copyright

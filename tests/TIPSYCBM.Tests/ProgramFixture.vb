@@ -22,10 +22,17 @@ Public Class ProgramFixture
         Form = WaitFor(Function() Application.OpenForms.OfType(Of frmCBM).FirstOrDefault(Function(f) f.watchTemp.Path <> ""))
     End Sub
 
-    ''' <summary>Ends the program through File > Exit.</summary>
+    ''' <summary>
+    ''' Ends the program through File > Exit, and checks that Exit deleted a regime file left in the
+    ''' temp folder; a failure here is reported as the collection's cleanup failure.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        Dim left As String = OnUI(Function() pathTemp) & "left.rgm"
+        IO.File.Copy(IO.Path.Combine(DataFolder, "coast.rgm"), left, True)
+        WaitFor(Function() If(OnUI(Function() Form.lstRegime.Items.Cast(Of Object).Any(Function(i) i.ToString() = "left.rgm")), "", Nothing))
         Form.BeginInvoke(Sub() Form.tsmExit.PerformClick())
         ui.Join()
+        Assert.False(IO.File.Exists(left), "File > Exit left " & left)
     End Sub
 
     ''' <summary>No regimes loaded, as at a start with an empty temp folder.</summary>

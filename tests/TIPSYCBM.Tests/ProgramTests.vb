@@ -71,6 +71,21 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub AboutShowsTheVersionLineEachTimeItOpens()
+        ' Under the test runner the program's My.Application.Info describes the runner, the entry
+        ' assembly, so its version stands where a start shows TIPSY-CBM.exe's 1.00.
+        Dim version As Version = p.OnUI(Function() Global.TIPSY_CBM.My.Application.Info.Version)
+        For Each opening As Integer In {1, 2}
+            p.Form.BeginInvoke(Sub() p.Form.tsmAbout.PerformClick())
+            Dim about As frmAbout = CType(ProgramFixture.WaitForDialog(), frmAbout)
+            Dim shown As String = p.OnUI(Function() about.Version.Text)
+            about.Invoke(Sub() about.Close())
+            ProgramFixture.WaitFor(Function() If(about.Visible, Nothing, about))
+            Assert.Equal(String.Format("Version {0}.{1:00} - September 3, 2013", version.Major, version.Minor), shown)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub HelpHandsTheInstructionsToTheDesktopOpener()
         ' An xdg-open of the test's own records what the program hands it.
         Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "opener")
