@@ -77,11 +77,9 @@ Public Class ProgramTests
         Dim version As Version = p.OnUI(Function() Global.TIPSY_CBM.My.Application.Info.Version)
         For Each opening As Integer In {1, 2}
             p.Form.BeginInvoke(Sub() p.Form.tsmAbout.PerformClick())
-            Dim about As frmAbout = CType(ProgramFixture.WaitForDialog(), frmAbout)
-            Dim shown As String = p.OnUI(Function() about.Version.Text)
-            about.Invoke(Sub() about.Close())
+            Dim about As frmAbout = CType(ProgramFixture.CloseDialog(), frmAbout)
             ProgramFixture.WaitFor(Function() If(about.Visible, Nothing, about))
-            Assert.Equal(String.Format("Version {0}.{1:00} - September 3, 2013", version.Major, version.Minor), shown)
+            Assert.Equal(String.Format("Version {0}.{1:00} - September 3, 2013", version.Major, version.Minor), p.OnUI(Function() about.Version.Text))
         Next
     End Sub
 
