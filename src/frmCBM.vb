@@ -115,7 +115,8 @@ Public Class frmCBM
                 ' Splits at the last separator so the folder keeps its trailing separator, e.g.
                 ' "C:\data\a" gives "C:\data\" and "a".
                 id = LoadRegime(f.Substring(0, sp + 1), f.Substring(sp + 1)).ToString("0")
-                lstRegime.Items.Add(New clsLstItm(f.Substring(sp + 1), id))
+                ' A file that fails to load gives -1 and is not listed, as in AddTempFiles.
+                If id <> "-1" Then lstRegime.Items.Add(New clsLstItm(f.Substring(sp + 1), id))
             Next
 
         End If
@@ -134,7 +135,8 @@ Public Class frmCBM
         grpBase.Visible = Not (lstRegime.SelectedIndex = -1)
         grpCBM.Visible = Not (lstRegime.SelectedIndex = -1)
         grpHeader.Visible = Not (lstRegime.SelectedIndex = -1)
-        tsbCBM.Enabled = Not (lstRegime.SelectedIndex = -1)
+        ' Stays off when CBM is not installed, as set at load.
+        tsbCBM.Enabled = pathCBMroot <> "" AndAlso Not (lstRegime.SelectedIndex = -1)
 
     End Sub
 

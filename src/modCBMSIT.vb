@@ -201,10 +201,10 @@ Module modCBMSIT
 
         If frmCBM.timStatus.Enabled = False Then
             writer.AbortWrite()
-            ' Pending finalizers run and a collection completes before the project file is
-            ' reported or opened.
-            GC.WaitForPendingFinalizers()
+            ' A collection completes and the finalizers of what it freed run before the project
+            ' file is reported or opened.
             GC.Collect()
+            GC.WaitForPendingFinalizers()
             ' With no toolbox folder the project is only saved. Otherwise toolbox.exe opens it.
             If pathCBMroot = "" Then
                 AddLog("CBM Project Saved: " & IO.Path.GetFileName(fileCbmDatabaseName), True)

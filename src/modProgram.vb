@@ -7,7 +7,7 @@ Module modProgram
     Friend AppNameFile As String = "TIPSY-CBM"
     Friend FansierCurUserKey As String = "Software\Example Agency\" & AppNameFile ''hkew current user settings key
     Friend VersionType As String = "" ' Obsolete - can contain beta(for example). For nothing put ""
-    Friend VersionDate As Date = Convert.ToDateTime("September 3, 2013")
+    Friend VersionDate As Date = Convert.ToDateTime("September 3, 2013", Globalization.CultureInfo.InvariantCulture)
     Friend pathProg As String = ""
     Friend pathTemp As String = ""
     Friend pathUser As String = ""
@@ -74,9 +74,10 @@ Module modProgram
             pathCBMout = pathUser
             MessageBox.Show("CBM doesn't seem to be installed on this machine.  Export to CBM will be disabled.")
         Else
-            ' Element 1 is the text between the first pair of double quotes. A value without a
-            ' quote throws here.
-            pathCBMroot = sd.ToString().Split(New [Char]() {""""c})(1)
+            ' A value that starts with a double quote gives the text up to the next quote, element
+            ' 1. A value without quotes is taken whole, and the folder is cut from it below.
+            pathCBMroot = sd.ToString()
+            If pathCBMroot.StartsWith("""") Then pathCBMroot = pathCBMroot.Split(New [Char]() {""""c})(1)
             ' Keeps everything up to and including the last separator, e.g. "C:\CBM\Tool.exe"
             ' gives "C:\CBM\".
             pathCBMroot = pathCBMroot.Substring(0, pathCBMroot.LastIndexOf(sep) + 1)

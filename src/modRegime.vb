@@ -232,7 +232,7 @@ Module modRegime
         Dim Lnes() As String
         Try
             'error with loading text because of different encoding
-            Lnes = File.ReadAllLines(path & Filename & ".rgm", Encoding.UTF7)
+            Lnes = File.ReadAllLines(path & Filename & ".rgm", Encoding.GetEncoding(28591))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             Return -1
@@ -245,6 +245,9 @@ Module modRegime
         rgm.path = path
 
         strMsg = LoadRegimeFile(rgm, Lnes)
+        If strMsg <> "" Then
+            MessageBox.Show("The following errors occured opening the Data Source: " & vbCrLf & path & Filename & ".rgm" & vbCrLf & vbCrLf & strMsg, "Error Opening Data Source", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
         Return rgmIdx
     End Function
     Friend Function LoadRegimeFromTemp(ByVal path As String, ByVal Filename As String) As Integer
@@ -256,7 +259,7 @@ Module modRegime
         Do
             Try
                 'error with loading text because of different encoding
-                Lnes = File.ReadAllLines(path & Filename, Encoding.UTF7)
+                Lnes = File.ReadAllLines(path & Filename, Encoding.GetEncoding(28591))
                 Exit Do
             Catch ex As Exception
                 If (Now - StartTime).TotalSeconds > 10 Then
@@ -511,13 +514,12 @@ Module modRegime
 
             Next
         End With
-        ' Defaults are applied after parsing. A value equal to the one already stored is not added
-        ' again.
-        addRegimeValue(rgm, gidAgeCurrent, "0", "0")
-        addRegimeValue(rgm, gidAgeHarvest, AgeMaxValue.ToString, AgeMaxValue.ToString)
+        ' Defaults are applied after parsing, only to variables that the file gave no value.
+        If GetUserValue(rgm, gidAgeCurrent) = "" Then addRegimeValue(rgm, gidAgeCurrent, "0", "0")
+        If GetUserValue(rgm, gidAgeHarvest) = "" Then addRegimeValue(rgm, gidAgeHarvest, AgeMaxValue.ToString, AgeMaxValue.ToString)
         ' The integer overload indexes GlobalVars(id).lst directly. So RegenMethod and UNFCCC need
         ' at least 1 list item, DistHistoric at least 2, and DistRecent at least 5.
-        addRegimeValue(rgm, gidRegenMeth, 0)
+        If GetUserValue(rgm, gidRegenMeth) = "" Then addRegimeValue(rgm, gidRegenMeth, 0)
 
         Dim SPUname As String
         ' RegionCode "RCO" decides the SPU whatever the district is. Any other or missing region
@@ -538,10 +540,10 @@ Module modRegime
                 End Select
         End Select
 
-        addRegimeValue(rgm, gidSPU, SPUname, "")
-        addRegimeValue(rgm, gidUNFCCC, 0)
-        addRegimeValue(rgm, gidDistHistoric, 1)
-        addRegimeValue(rgm, gidDistRecent, 4)
+        If GetUserValue(rgm, gidSPU) = "" Then addRegimeValue(rgm, gidSPU, SPUname, "")
+        If GetUserValue(rgm, gidUNFCCC) = "" Then addRegimeValue(rgm, gidUNFCCC, 0)
+        If GetUserValue(rgm, gidDistHistoric) = "" Then addRegimeValue(rgm, gidDistHistoric, 1)
+        If GetUserValue(rgm, gidDistRecent) = "" Then addRegimeValue(rgm, gidDistRecent, 4)
         Return strRET
     End Function
     Friend Sub SetupREG(ByRef rgm As clsRegime)

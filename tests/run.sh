@@ -1,6 +1,6 @@
 #!/usr/bin/env bash
 # Builds the program and its tests, then runs the tests under Mono on a virtual display, with a
-# home and temp folder of their own.
+# home, temp folder and registry of their own.
 set -euo pipefail
 cd "$(dirname "$0")/TIPSYCBM.Tests"
 dotnet build -v q -nologo
@@ -11,7 +11,7 @@ scratch=$(mktemp -d)
 trap 'rm -rf "$scratch"' EXIT
 mkdir "$scratch/home" "$scratch/tmp"
 set +e
-HOME="$scratch/home" TMPDIR="$scratch/tmp" xvfb-run -a mono "$out/xunit.console.exe" "$out/TIPSY-CBM.Tests.dll" -noappdomain "$@" | tee "$scratch/out"
+HOME="$scratch/home" TMPDIR="$scratch/tmp" MONO_REGISTRY_PATH="$scratch/registry" xvfb-run -a mono "$out/xunit.console.exe" "$out/TIPSY-CBM.Tests.dll" -noappdomain "$@" | tee "$scratch/out"
 rc=${PIPESTATUS[0]}
 # The closing line in the plain form: N passed, N failed, N skipped.
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$scratch/out" |

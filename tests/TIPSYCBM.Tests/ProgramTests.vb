@@ -38,6 +38,38 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub AFileThatFailsToLoadIsNotListed()
+        IO.File.Copy(IO.Path.Combine(ProgramFixture.DataFolder, "coast.rgm"), IO.Path.Combine(ProgramFixture.DataFolder, "COAST.RGM"), True)
+        p.OpenFiles("interior.rgm", "COAST.RGM")
+        Assert.Equal({"interior.rgm"}, p.OnUI(Function() p.Form.lstRegime.Items.Cast(Of Object).Select(Function(i) i.ToString()).ToArray()))
+        Assert.Equal("interior.rgm", p.OnUI(Function() cRGM.Single().filename))
+    End Sub
+
+    <Fact>
+    Public Sub StartReadsItsVersionDateUnderAnotherCalendar()
+        ' A domain of its own runs the program's module initializer again, under Saudi Arabia's culture.
+        Dim domain As AppDomain = AppDomain.CreateDomain("ar-SA", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            domain.DoCallBack(AddressOf ReadVersionDateInArabic)
+            Assert.Equal(New Date(2013, 9, 3), domain.GetData("VersionDate"))
+        Finally
+            AppDomain.Unload(domain)
+        End Try
+    End Sub
+
+    Private Shared Sub ReadVersionDateInArabic()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-SA")
+        Try
+            ' Read through a delegate, whose body is compiled only when called, after the culture is set.
+            Dim read As Func(Of Date) = Function() VersionDate
+            AppDomain.CurrentDomain.SetData("VersionDate", read())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RegimeArrivingInTheTempFolderIsListed()
         IO.File.Copy(IO.Path.Combine(ProgramFixture.DataFolder, "coast.rgm"), p.OnUI(Function() pathTemp) & "arrived.rgm")
         ProgramFixture.WaitFor(Function() If(p.OnUI(Function() p.Form.lstRegime.Items.Count) > 0, "", Nothing))

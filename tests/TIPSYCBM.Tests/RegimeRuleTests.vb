@@ -47,6 +47,13 @@ Public Class RegimeRuleTests
         Assert.Equal("TOPIC not found:*Bogus" & vbCrLf, rgm.Header)
     End Sub
 
+    <Fact>
+    Public Sub ValuesFromTheFileStandOverTheDefaults()
+        Dim rgm As clsRegime = Load("*FansierVars", "AgeCurrent" & vbTab & "25", "AgeHarvest" & vbTab & "70", "RegenMethod" & vbTab & "N", "SPU" & vbTab & "39",
+                                    "DistRecent" & vbTab & "Partial cut", "*FansierData", SpeciesRow, Row(60, 200, 100))
+        Assert.Equal({"25", "70", "N", "39", "Partial cut"}, {gidAgeCurrent, gidAgeHarvest, gidRegenMeth, gidSPU, gidDistRecent}.Select(Function(id) GetUserValue(rgm, id)))
+    End Sub
+
     <Theory>
     <InlineData("RCO", "DSS", "41")>
     <InlineData("RNO", "DSS", "40")>
