@@ -68,6 +68,12 @@ Public Class ProgramFixture
         Form.Invoke(work)
     End Sub
 
+    ''' <summary>Writes a program that records in the file record the first argument it is run with.</summary>
+    Public Shared Sub WriteRecorder(ByVal program As String, ByVal record As String)
+        IO.File.WriteAllText(program, "#!/bin/sh" & vbLf & "printf %s ""$1"" > " & record & vbLf)
+        Process.Start("chmod", "+x " & program).WaitForExit()
+    End Sub
+
     ''' <summary>Waits for a dialog over the main window, then closes it and returns it.</summary>
     Public Shared Function CloseDialog() As Form
         Dim dialog As Form = WaitForDialog()

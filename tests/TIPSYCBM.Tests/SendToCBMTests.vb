@@ -9,7 +9,7 @@ Public Class SendToCBMTests
     Implements IDisposable
     Private ReadOnly p As ProgramFixture
     Private ReadOnly model As String = IO.Path.Combine(IO.Path.GetTempPath(), "CBM")
-    Private ReadOnly launched As String = IO.Path.Combine(IO.Path.GetTempPath(), "CBM", "launched")
+    Private ReadOnly launched As String = IO.Path.Combine(model, "launched")
     ''' <summary>pathCBMroot, pathCBMdb and pathCBMout as the start set them, without the model.</summary>
     Private ReadOnly started As String()
 
@@ -41,8 +41,7 @@ Public Class SendToCBMTests
         For Each db As String In {"ArchiveIndex_Beta_Install.mdb", "InputDB_Template.mdb"}
             IO.File.Copy(started(1) & db, IO.Path.Combine(model, "Admin", "DBs", db), True)
         Next
-        IO.File.WriteAllText(toolbox, "#!/bin/sh" & vbLf & "printf %s ""$1"" > " & launched & vbLf)
-        Process.Start("chmod", "+x " & toolbox).WaitForExit()
+        ProgramFixture.WriteRecorder(toolbox, launched)
         Using key As RegistryKey = Registry.ClassesRoot.CreateSubKey("CBM Project File\shell\open\command")
             key.SetValue("", String.Format(command, toolbox))
         End Using
