@@ -20,7 +20,7 @@ Public Class frmCBM
         'do some cleanup
         If OnExitDeleteTemp Then
             ' Only files with the regime extension in the temp folder are deleted.
-            For Each fl As String In IO.Directory.GetFiles(pathTemp, "*" & ExtFileName(1))
+            For Each fl As String In IO.Directory.GetFiles(pathTemp, "*" & ExtFileName(eFileType.Regime))
                 IO.File.Delete(fl)
             Next
         End If
@@ -38,7 +38,7 @@ Public Class frmCBM
         PopulateData()
 
         If OnLoadOpenFiles Then
-            Dim files() As String = IO.Directory.GetFiles(pathTemp, "*" & ExtFileName(1))
+            Dim files() As String = IO.Directory.GetFiles(pathTemp, "*" & ExtFileName(eFileType.Regime))
             Dim du As Integer = -1
             For ii As Integer = 0 To files.GetUpperBound(0)
                 ' Keeps only the file name, e.g. a pathTemp of 8 characters drops the first 8
@@ -102,7 +102,7 @@ Public Class frmCBM
 
     Private Sub tsbLoadRegime_Click(sender As Object, e As EventArgs) Handles tsbLoadRegime.Click, tsmLoadRegime.Click
         Dim fl As New OpenFileDialog
-        fl.Filter = "Regime File (*" & ExtFileName(1) & ")|*" & ExtFileName(1)
+        fl.Filter = "Regime File (*" & ExtFileName(eFileType.Regime) & ")|*" & ExtFileName(eFileType.Regime)
         fl.Multiselect = True
         fl.FilterIndex = 1
         fl.InitialDirectory = pathUser
@@ -178,7 +178,7 @@ Public Class frmCBM
     Private Sub watchTemp_Created(sender As Object, e As IO.FileSystemEventArgs) Handles watchTemp.Created
         ' e.Name is relative to the watched folder, so it is passed with pathTemp like the files
         ' found at startup.
-        If e.Name.EndsWith(ExtFileName(1)) Then
+        If e.Name.EndsWith(ExtFileName(eFileType.Regime)) Then
             ' Restores and raises the window so the user sees the newly arrived regime.
             If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal
             Me.BringToFront()

@@ -513,9 +513,8 @@ Module modCBMSIT
             Dim Yield As Yield
             For s = 0 To cRGM(j).cSpecCode.GetUpperBound(0)
                 Yield = New Yield
-                ' eClassifier.none is 0, so this is always the first species code, matching the
-                ' inventory and the events.
-                Yield.Classifiers.Item(Data.Classifiers(eClassifier.Species - 1).ID) = cRGM(j).cSpecCode(eClassifier.none)
+                ' Always the first species code, matching the inventory and the events.
+                Yield.Classifiers.Item(Data.Classifiers(eClassifier.Species - 1).ID) = cRGM(j).cSpecCode(0)
                 Yield.Classifiers.Item(Data.Classifiers(eClassifier.Regime - 1).ID) = j.ToString("0")
                 Yield.Classifiers.Item(Data.Classifiers(eClassifier.BEC - 1).ID) = GetUserValue(cRGM(j), gidBEC)
                 Yield.Classifiers.Item(Data.Classifiers(eClassifier.RegenMethod - 1).ID) = GetUserValue(cRGM(j), gidRegenMeth)
