@@ -39,7 +39,6 @@ Public Class frmCBM
 
         If OnLoadOpenFiles Then
             Dim files() As String = IO.Directory.GetFiles(pathTemp, "*" & ExtFileName(eFileType.Regime))
-            Dim du As Integer = -1
             For ii As Integer = 0 To files.GetUpperBound(0)
                 ' Keeps only the file name, e.g. a pathTemp of 8 characters drops the first 8
                 ' characters of each full path.

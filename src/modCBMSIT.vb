@@ -332,7 +332,7 @@ Module modCBMSIT
         Next
         Data.Classifiers.Add(Species)
 
-        'Regeneration----------------------------------------------------------------------------
+        'Regime----------------------------------------------------------------------------------
         Regime = New Classifier(1, 2, sClassifier(eClassifier.Regime))
         Regime.ClassifierValues = New List(Of ClassifierValue)
         For j = 0 To cRGM.GetUpperBound(0)
@@ -350,7 +350,7 @@ Module modCBMSIT
         Next
         Data.Classifiers.Add(BEC)
 
-        'reneration Methods----------------------------------------------------------------------------------------------
+        'Regeneration Methods----------------------------------------------------------------------------------------------
         RegenMethod = New Classifier(3, 4, sClassifier(eClassifier.RegenMethod))
         RegenMethod.ClassifierValues = New List(Of ClassifierValue)
         With GlobalVars(gidRegenMeth)
@@ -407,7 +407,6 @@ Module modCBMSIT
     Private Sub FillDisturbanceEvents(ByRef Data As UserDataSet)
         Data.DisturbanceEvents = New List(Of DisturbanceEvent)
 
-        Dim AgeMax As Integer = 200
         Dim DistEvent As DisturbanceEvent
         Dim i As Integer, aID As Integer
 

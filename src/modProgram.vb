@@ -5,7 +5,7 @@ Module modProgram
     Friend OnLoadOpenFiles As Boolean = True
     Friend OnExitDeleteTemp As Boolean = True
     Friend AppNameFile As String = "TIPSY-CBM"
-    Friend FansierCurUserKey As String = "Software\Example Agency\" & AppNameFile ''hkew current user settings key
+    Friend FansierCurUserKey As String = "Software\Example Agency\" & AppNameFile ' HKEY_CURRENT_USER settings key
     Friend VersionType As String = "" ' Obsolete - can contain beta(for example). For nothing put ""
     Friend VersionDate As Date = Convert.ToDateTime("September 3, 2013", Globalization.CultureInfo.InvariantCulture)
     Friend pathProg As String = ""

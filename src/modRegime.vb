@@ -300,9 +300,6 @@ Module modRegime
         Dim strRET As String = ""
         Dim ProductStart As Integer = -1
 
-        Dim ColStart As Integer = -1
-        Dim ColEnd As Integer = -1
-        Dim RowStart As Integer = -1
         Dim ColMaxValue As Double = 0
         Dim AgeMaxValue As Integer = 0
 
