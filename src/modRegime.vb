@@ -245,9 +245,7 @@ Module modRegime
         rgm.path = path
 
         strMsg = LoadRegimeFile(rgm, Lnes)
-        If strMsg <> "" Then
-            MessageBox.Show("The following errors occured opening the Data Source: " & vbCrLf & path & Filename & ".rgm" & vbCrLf & vbCrLf & strMsg, "Error Opening Data Source", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+        ShowLoadErrors(path & Filename & ".rgm", strMsg)
         Return rgmIdx
     End Function
     Friend Function LoadRegimeFromTemp(ByVal path As String, ByVal Filename As String) As Integer
@@ -275,11 +273,18 @@ Module modRegime
         rgm.path = path
 
         strMsg = LoadRegimeFile(rgm, Lnes)
-        If strMsg <> "" Then
-            MessageBox.Show("The following errors occured opening the Data Source: " & vbCrLf & path & Filename & vbCrLf & vbCrLf & strMsg, "Error Opening Data Source", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+        ShowLoadErrors(path & Filename, strMsg)
         Return rgmIdx
     End Function
+
+    ''' <summary>
+    ''' Shows what LoadRegimeFile reported for the file, if anything.
+    ''' </summary>
+    Private Sub ShowLoadErrors(ByVal filePath As String, ByVal strMsg As String)
+        If strMsg <> "" Then
+            MessageBox.Show("The following errors occured opening the Data Source: " & vbCrLf & filePath & vbCrLf & vbCrLf & strMsg, "Error Opening Data Source", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
 
     ''' <summary>
     ''' This appends to cRGM, returns the new index, and hands back the new regime through rgm.
